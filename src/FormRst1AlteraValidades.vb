@@ -1,0 +1,174 @@
+Imports System.Data.SqlClient
+
+Public Class FormRst1AlteraValidades
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Clearing the article list makes the next entry or drop-down reload it from the database.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancelar.Click
+        LimpaComboArtigos()
+        LimpaComboLotes()
+
+    End Sub
+
+
+    Private Sub LimpaComboArtigos()
+        ComboBoxArtigos.Items.Clear()
+        LimpaComboLotes()
+    End Sub
+    Private Sub LimpaComboLotes()
+        ComboBoxLotes.Items.Clear()
+        DateTimeValidade.Text = ""
+    End Sub
+
+
+    Private Sub CarregaListaArtigos()
+        ComboBoxArtigos.Items.Clear()
+
+
+        ' Any connection or query error is ignored and leaves the list empty or partly filled.
+        Try
+            Dim Connecçao As SqlConnection = New SqlConnection(Class_RstGlobais.conecçao)
+            Connecçao.Open()
+
+            ' One entry is added per row, so an article with several active lots is listed once
+            ' per lot.
+            Dim Commando As SqlCommand = New SqlCommand("select  StrM2005CodArtigo, strM2005Lote from USR_Rst2_View_ConsultaLotesActivos  ", Connecçao)
+            Dim leitor As SqlDataReader
+
+
+            leitor = Commando.ExecuteReader
+
+            Dim Vartigo As String
+
+
+            Do
+                While leitor.Read
+
+
+                    Vartigo = String.Empty
+
+                    ' A null code fails the string conversion and is added as an empty entry.
+                    Try
+                        Vartigo = leitor("StrM2005CodArtigo")
+
+                    Catch ex As Exception
+
+                    End Try
+
+
+                    ComboBoxArtigos.Items.Add(Vartigo)
+
+
+                End While
+
+            Loop While leitor.NextResult
+
+            FormRst0Principal.ToolStripProgressBar1.Value = 0
+
+            leitor.Close()
+            Connecçao.Close()
+
+        Catch ex As Exception
+
+        End Try
+
+    End Sub
+
+    Private Sub CarregaListaLotes(ByVal Produto As String)
+        ComboBoxLotes.Items.Clear()
+
+        Dim parte As String = String.Empty
+
+        Try
+            parte = Strings.Left(Produto, 4)
+        Catch ex As Exception
+
+        End Try
+
+        ''•••••••••••••••••••••••••••••••••••••••
+        ''Carrega Lotes
+        ''•••••••••••••••••••••••••••••••••••••••
+        Try
+            Dim Connecçao As SqlConnection = New SqlConnection(Class_RstGlobais.conecçao)
+            Connecçao.Open()
+
+            Dim Commando As SqlCommand = New SqlCommand("select strM2005Lote from USR_Rst2_View_ConsultaLotesActivos where StrM2005CodArtigo = @Produto order by strM2005Lote DESC ", Connecçao)
+            ' A cleared selection gives Nothing, which is sent as an empty string.
+            Commando.Parameters.AddWithValue("@Produto", If(Produto, String.Empty))
+            Dim leitor As SqlDataReader
+
+
+            leitor = Commando.ExecuteReader
+
+            Dim Vlote As String
+
+
+            Do
+                While leitor.Read
+
+
+                    Vlote = String.Empty
+
+                    Try
+                        Vlote = leitor("strM2005Lote")
+
+                    Catch ex As Exception
+
+                    End Try
+
+
+                    ComboBoxLotes.Items.Add(Vlote)
+
+
+                End While
+
+            Loop While leitor.NextResult
+
+            FormRst0Principal.ToolStripProgressBar1.Value = 0
+
+            leitor.Close()
+            Connecçao.Close()
+
+        Catch ex As Exception
+            ' On any failure the lot list and date are also cleared.
+            LimpaComboLotes()
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Runs on both drop-down and focus entry. The lot list and date are cleared each time, but
+    ''' articles are queried only while the list is empty, so they load once until Cancel clears
+    ''' them.
+    ''' </summary>
+    Private Sub ComboBoxArtigos_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxArtigos.DropDown, ComboBoxArtigos.Enter
+
+        LimpaComboLotes()
+        If ComboBoxArtigos.Items.Count = 0 Then
+            CarregaListaArtigos()
+        Else
+
+        End If
+
+
+    End Sub
+
+
+    Private Sub ComboBoxArtigos_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxArtigos.SelectedIndexChanged
+        Dim Produto As String = CType(ComboBoxArtigos.SelectedItem, String)
+        ComboBoxLotes.Text = ""
+
+        CarregaListaLotes(Produto)
+
+
+    End Sub
+
+    Private Sub ButtonGravar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGravar.Click
+
+    End Sub
+End Class
