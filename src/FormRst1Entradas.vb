@@ -21,6 +21,17 @@ Partial Public Class FormRst1Entradas
         InitializeComponent()
     End Sub
 
+    Private Sub FormRst1Entradas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        Parametro1 = "SIM"
+        Parametro2 = "SIM"
+        Parametro3 = "SIM"
+        Parametro4 = "SIM"
+        Parametro5 = "SIM"
+        Parametro6 = "SIM"
+        ParametroObs = String.Empty
+        QtdEtiq = 1
+    End Sub
+
     'Descartar substituições de formulário para limpar a lista de componentes.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -1,0 +1,5 @@
+Module Program
+    Sub Main()
+        Application.Run(FormRst0Principal)
+    End Sub
+End Module
