@@ -170,5 +170,24 @@ Public Class FormRst1AlteraValidades
 
     Private Sub ButtonGravar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGravar.Click
 
+        Try
+            Dim Connecçao As SqlConnection = New SqlConnection(Class_RstGlobais.conecçao)
+            Connecçao.Open()
+
+            Dim Commando As SqlCommand = New SqlCommand("update M2005 set dtmM2005Validade = @Validade, strM2005Obs = @Obs where StrM2005CodArtigo = @Produto and strM2005Lote = @Lote", Connecçao)
+            Commando.Parameters.AddWithValue("@Validade", DateTimeValidade.Value)
+            Commando.Parameters.AddWithValue("@Obs", TextBoxObs.Text)
+            Commando.Parameters.AddWithValue("@Produto", ComboBoxArtigos.Text)
+            Commando.Parameters.AddWithValue("@Lote", ComboBoxLotes.Text)
+            Commando.ExecuteNonQuery()
+
+            Connecçao.Close()
+
+        Catch ex As Exception
+
+        End Try
+
+        LimpaComboArtigos()
+
     End Sub
 End Class
