@@ -49,7 +49,8 @@ Public Module SqlServer
                 Do
                     header = input.ReadBytes(8)
                     If header.Length < 8 Then Return
-                    message.Write(input.ReadBytes(header(2) * 256 + header(3) - 8), 0, header(2) * 256 + header(3) - 8)
+                    Dim body = input.ReadBytes(header(2) * 256 + header(3) - 8)
+                    message.Write(body, 0, body.Length)
                 Loop Until (header(1) And 1) = 1
                 message.Position = 0
                 Dim r As New BinaryReader(message, Encoding.Unicode)

@@ -32,6 +32,16 @@ Public Class ScreensTests
         Return Forms.FormRst1AlteraValidades
     End Function
 
+    ''' <summary>
+    ''' Drops down "Codigo de Artigo" on a new screen and chooses the article at that index.
+    ''' </summary>
+    Private Function EscolheArtigo(ByVal indice As Integer) As FormRst1AlteraValidades
+        Dim Form = AbreAlteraValidades()
+        Form.ComboBoxArtigos.DroppedDown = True
+        Form.ComboBoxArtigos.SelectedIndex = indice
+        Return Form
+    End Function
+
     Private Shared Function Itens(ByVal combo As Windows.Forms.ComboBox) As String()
         Return combo.Items.Cast(Of String)().ToArray()
     End Function
@@ -69,9 +79,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub LotsOfTheChosenArticleHighestFirst()
-        Dim Form = AbreAlteraValidades()
-        Form.ComboBoxArtigos.DroppedDown = True
-        Form.ComboBoxArtigos.SelectedIndex = 0
+        Dim Form = EscolheArtigo(0)
         Assert.Equal({"L2", "L1"}, Itens(Form.ComboBoxLotes))
         Form.ComboBoxArtigos.SelectedIndex = -1
         Assert.Empty(Itens(Form.ComboBoxLotes))
@@ -79,9 +87,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub CancelarEmptiesBothLists()
-        Dim Form = AbreAlteraValidades()
-        Form.ComboBoxArtigos.DroppedDown = True
-        Form.ComboBoxArtigos.SelectedIndex = 2
+        Dim Form = EscolheArtigo(2)
         Form.ButtonCancelar.PerformClick()
         Assert.Empty(Itens(Form.ComboBoxArtigos))
         Assert.Empty(Itens(Form.ComboBoxLotes))
@@ -96,9 +102,7 @@ Public Class ScreensTests
 
     <Fact>
     Public Sub GravarSavesTheChosenLotOnly()
-        Dim Form = AbreAlteraValidades()
-        Form.ComboBoxArtigos.DroppedDown = True
-        Form.ComboBoxArtigos.SelectedIndex = 0
+        Dim Form = EscolheArtigo(0)
         Form.ComboBoxLotes.SelectedIndex = 1
         Form.DateTimeValidade.Value = #3/4/2027#
         Form.TextBoxObs.Text = "Reanálise"
