@@ -106,27 +106,27 @@ Public Module SqlServer
         Try
             Using command As New SqliteCommand(sql, db)
                 command.Parameters.AddRange(parameters.ToArray())
-                Dim r = command.ExecuteReader()
-                Do
-                    If r.FieldCount > 0 Then
-                        w.Write(CByte(&H81)) : w.Write(CShort(r.FieldCount))
-                        For i = 0 To r.FieldCount - 1
-                            w.Write(0) : w.Write(CShort(1)) : w.Write(CByte(&HE7)) : w.Write(CShort(8000)) : w.Write(Collation) : BVarChar(w, r.GetName(i))
-                        Next
-                        Dim rows = 0
-                        While r.Read()
-                            w.Write(CByte(&HD1))
+                Using r = command.ExecuteReader()
+                    Do
+                        If r.FieldCount > 0 Then
+                            w.Write(CByte(&H81)) : w.Write(CShort(r.FieldCount))
                             For i = 0 To r.FieldCount - 1
-                                Dim value = If(r.IsDBNull(i), Nothing, CStr(r.GetValue(i)))
-                                w.Write(CShort(If(value Is Nothing, -1, value.Length * 2))) : w.Write(If(value, "").ToCharArray())
+                                w.Write(0) : w.Write(CShort(1)) : w.Write(CByte(&HE7)) : w.Write(CShort(8000)) : w.Write(Collation) : BVarChar(w, r.GetName(i))
                             Next
-                            rows += 1
-                        End While
-                        Done(w, &HFD, &H11, rows)
-                    End If
-                Loop While r.NextResult()
-                Done(w, last, &H10, Math.Max(r.RecordsAffected, 0))
-                r.Close()
+                            Dim rows = 0
+                            While r.Read()
+                                w.Write(CByte(&HD1))
+                                For i = 0 To r.FieldCount - 1
+                                    Dim value = If(r.IsDBNull(i), Nothing, CStr(r.GetValue(i)))
+                                    w.Write(CShort(If(value Is Nothing, -1, value.Length * 2))) : w.Write(If(value, "").ToCharArray())
+                                Next
+                                rows += 1
+                            End While
+                            Done(w, &HFD, &H11, rows)
+                        End If
+                    Loop While r.NextResult()
+                    Done(w, last, &H10, Math.Max(r.RecordsAffected, 0))
+                End Using
             End Using
         Catch ex As SqliteException
             w.Seek(0, SeekOrigin.Begin) : w.BaseStream.SetLength(0)
