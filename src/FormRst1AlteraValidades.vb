@@ -29,9 +29,10 @@ Public Class FormRst1AlteraValidades
         ComboBoxArtigos.Items.Clear()
 
 
-        ' Any connection or query error is ignored and leaves the list empty or partly filled.
+        ' A connection or query error is shown and leaves the list empty.
+        Dim Connecçao As SqlConnection = Nothing
         Try
-            Dim Connecçao As SqlConnection = New SqlConnection(Class_RstGlobais.conecçao)
+            Connecçao = New SqlConnection(Class_RstGlobais.conecçao)
             Connecçao.Open()
 
             ' One entry is added per row, so an article with several active lots is listed once
@@ -73,7 +74,10 @@ Public Class FormRst1AlteraValidades
             Connecçao.Close()
 
         Catch ex As Exception
-
+            ComboBoxArtigos.Items.Clear()
+            MsgBox(ex.Message)
+        Finally
+            If Connecçao IsNot Nothing Then Connecçao.Close()
         End Try
 
     End Sub
@@ -92,8 +96,9 @@ Public Class FormRst1AlteraValidades
         ''•••••••••••••••••••••••••••••••••••••••
         ''Carrega Lotes
         ''•••••••••••••••••••••••••••••••••••••••
+        Dim Connecçao As SqlConnection = Nothing
         Try
-            Dim Connecçao As SqlConnection = New SqlConnection(Class_RstGlobais.conecçao)
+            Connecçao = New SqlConnection(Class_RstGlobais.conecçao)
             Connecçao.Open()
 
             Dim Commando As SqlCommand = New SqlCommand("select strM2005Lote from USR_Rst2_View_ConsultaLotesActivos where StrM2005CodArtigo = @Produto order by strM2005Lote DESC ", Connecçao)
@@ -136,7 +141,9 @@ Public Class FormRst1AlteraValidades
         Catch ex As Exception
             ' On any failure the lot list and date are also cleared.
             LimpaComboLotes()
-
+            MsgBox(ex.Message)
+        Finally
+            If Connecçao IsNot Nothing Then Connecçao.Close()
         End Try
 
     End Sub
@@ -170,8 +177,9 @@ Public Class FormRst1AlteraValidades
 
     Private Sub ButtonGravar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGravar.Click
 
+        Dim Connecçao As SqlConnection = Nothing
         Try
-            Dim Connecçao As SqlConnection = New SqlConnection(Class_RstGlobais.conecçao)
+            Connecçao = New SqlConnection(Class_RstGlobais.conecçao)
             Connecçao.Open()
 
             Dim Commando As SqlCommand = New SqlCommand("update M2005 set dtmM2005Validade = @Validade, strM2005Obs = @Obs where StrM2005CodArtigo = @Produto and strM2005Lote = @Lote", Connecçao)
@@ -180,14 +188,13 @@ Public Class FormRst1AlteraValidades
             Commando.Parameters.AddWithValue("@Produto", ComboBoxArtigos.Text)
             Commando.Parameters.AddWithValue("@Lote", ComboBoxLotes.Text)
             Commando.ExecuteNonQuery()
-
-            Connecçao.Close()
+            LimpaComboArtigos()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            If Connecçao IsNot Nothing Then Connecçao.Close()
         End Try
-
-        LimpaComboArtigos()
 
     End Sub
 End Class
