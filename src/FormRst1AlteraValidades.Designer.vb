@@ -28,7 +28,7 @@ Partial Class FormRst1AlteraValidades
         Me.Label2 = New System.Windows.Forms.Label
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.ButtonGravar = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
+        Me.ButtonSair = New System.Windows.Forms.Button
         Me.ButtonCancelar = New System.Windows.Forms.Button
         Me.TextBoxObs = New System.Windows.Forms.TextBox
         Me.DateTimeValidade = New System.Windows.Forms.DateTimePicker
@@ -75,7 +75,7 @@ Partial Class FormRst1AlteraValidades
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.ButtonGravar)
-        Me.GroupBox1.Controls.Add(Me.Button3)
+        Me.GroupBox1.Controls.Add(Me.ButtonSair)
         Me.GroupBox1.Controls.Add(Me.ButtonCancelar)
         Me.GroupBox1.Controls.Add(Me.TextBoxObs)
         Me.GroupBox1.Controls.Add(Me.DateTimeValidade)
@@ -101,15 +101,15 @@ Partial Class FormRst1AlteraValidades
         Me.ButtonGravar.Text = "GRAVAR"
         Me.ButtonGravar.UseVisualStyleBackColor = False
         '
-        'Button3
+        'ButtonSair
         '
-        Me.Button3.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
-        Me.Button3.Location = New System.Drawing.Point(453, 18)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(84, 80)
-        Me.Button3.TabIndex = 5
-        Me.Button3.Text = "SAIR"
-        Me.Button3.UseVisualStyleBackColor = False
+        Me.ButtonSair.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.ButtonSair.Location = New System.Drawing.Point(453, 18)
+        Me.ButtonSair.Name = "ButtonSair"
+        Me.ButtonSair.Size = New System.Drawing.Size(84, 80)
+        Me.ButtonSair.TabIndex = 5
+        Me.ButtonSair.Text = "SAIR"
+        Me.ButtonSair.UseVisualStyleBackColor = False
         '
         'ButtonCancelar
         '
@@ -192,5 +192,5 @@ Partial Class FormRst1AlteraValidades
     Friend WithEvents TextBoxObs As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSair As System.Windows.Forms.Button
 End Class

@@ -1,14 +1,14 @@
 Imports System.Data.SqlClient
 
 Public Class FormRst1AlteraValidades
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub ButtonSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSair.Click
         Me.Close()
     End Sub
 
     ''' <summary>
     ''' Clearing the article list makes the next entry or drop-down reload it from the database.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancelar.Click
+    Private Sub ButtonCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancelar.Click
         LimpaComboArtigos()
         LimpaComboLotes()
 

@@ -96,7 +96,7 @@ Public Class ScreensTests
     <Fact>
     Public Sub SairClosesTheScreen()
         Dim Form = AbreAlteraValidades()
-        Form.Button3.PerformClick()
+        Form.ButtonSair.PerformClick()
         Assert.True(Form.IsDisposed)
     End Sub
 
