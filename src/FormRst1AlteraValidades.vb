@@ -85,14 +85,6 @@ Public Class FormRst1AlteraValidades
     Private Sub CarregaListaLotes(ByVal Produto As String)
         ComboBoxLotes.Items.Clear()
 
-        Dim parte As String = String.Empty
-
-        Try
-            parte = Strings.Left(Produto, 4)
-        Catch ex As Exception
-
-        End Try
-
         ''•••••••••••••••••••••••••••••••••••••••
         ''Carrega Lotes
         ''•••••••••••••••••••••••••••••••••••••••
