@@ -10,7 +10,7 @@ Imports Mono.Data.Sqlite
 
 Public Module SqlServer
     Private ReadOnly Collation As Byte() = {9, 4, &HD0, 0, &H34}
-    Private Database As String
+    Private ConnectionString As String
 
     Sub Main(ByVal args As String())
         Start(args(0))
@@ -21,9 +21,9 @@ Public Module SqlServer
     ''' Opens the database file and serves connections in the background.
     ''' </summary>
     Public Sub Start(ByVal file As String)
-        Database = "Data Source=" & file
+        ConnectionString = "Data Source=" & file
         If Not IO.File.Exists(file) Then
-            Using db As New SqliteConnection(Database), schema As New SqliteCommand(IO.File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RST2SAP.sql")), db)
+            Using db As New SqliteConnection(ConnectionString), schema As New SqliteCommand(IO.File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RST2SAP.sql")), db)
                 db.Open()
                 schema.ExecuteNonQuery()
             End Using
@@ -40,7 +40,7 @@ Public Module SqlServer
     End Sub
 
     Private Sub Serve(ByVal client As TcpClient)
-        Using db As New SqliteConnection(Database), stream = client.GetStream()
+        Using db As New SqliteConnection(ConnectionString), stream = client.GetStream()
             db.Open()
             Dim input As New BinaryReader(stream)
             Do
