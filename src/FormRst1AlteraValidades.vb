@@ -150,8 +150,6 @@ Public Class FormRst1AlteraValidades
         LimpaComboLotes()
         If ComboBoxArtigos.Items.Count = 0 Then
             CarregaListaArtigos()
-        Else
-
         End If
 
 
